@@ -10,11 +10,12 @@ Public Class clsError
         ' A resource manager is defined
         Private Shared gResourcesManager As ResourceManager
 
-        ' The resource manager is instantiated from the executing assembly
+        ' The resource manager is instantiated from the executing assembly, whose name leads the
+        ' name of its Resources, so each program and library that links this file finds its own
         Public Shared Sub InitializeResources()
             Dim fAssembly As Assembly
             fAssembly = Assembly.GetExecutingAssembly
-            gResourcesManager = New ResourceManager("FinIntegrateADUserPatch.Resources", fAssembly)
+            gResourcesManager = New ResourceManager(fAssembly.GetName().Name & ".Resources", fAssembly)
             gResourcesManager.IgnoreCase = True
         End Sub
 
