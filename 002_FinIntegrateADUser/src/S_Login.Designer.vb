@@ -73,7 +73,7 @@ Partial Class S_Login
         '
         'picBoxLogo
         '
-        Me.picBoxLogo.Image = Global.FinIntegrateADUser.My.Resources.Resources.Mimetia_LogoSmall2
+        Me.picBoxLogo.Image = Global.FinIntegrateADUser.My.Resources.Resources.Finmerge_LogoSmall2
         Me.picBoxLogo.InitialImage = Nothing
         Me.picBoxLogo.Location = New System.Drawing.Point(5, 198)
         Me.picBoxLogo.Name = "picBoxLogo"
