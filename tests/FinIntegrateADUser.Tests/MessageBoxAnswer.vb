@@ -19,10 +19,8 @@ Public Class MessageBoxAnswer
     Private Sub tmrAnswer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAnswer.Tick
         For Each frm As Form In Application.OpenForms
             If frm.GetType().Name = "MessageBoxForm" Then
-                For Each ctl As Control In frm.Controls
-                    If TypeOf ctl Is Label OrElse ctl.GetType().Name = "MessageBoxLabel" Then Text &= ctl.Text
-                Next
-                If Text = "" Then Text = frm.Text
+                ' Mono's message box paints its text from this field.
+                Text = CStr(frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm))
                 For Each ctl As Control In frm.Controls
                     If TypeOf ctl Is Button AndAlso ctl.Text.Replace("&", "") = psAnswer Then
                         Count += 1
