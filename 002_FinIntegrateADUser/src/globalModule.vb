@@ -25,11 +25,14 @@ Module globalModule
         Try
             SplashFrom = New Animated()
             SplashFrom.Parent = Nothing
-            ' ShowDialog blocks until the splash closes, so BringToFront runs only afterwards.
-            SplashFrom.ShowDialog()
+            ' Run blocks until the splash closes, so BringToFront runs only afterwards. A modal
+            ' splash would leave the caller's window disabled once this thread is aborted.
+            Application.Run(SplashFrom)
             SplashFrom.BringToFront()
 
         Catch Ex As Exception
+            ' The caller ends the splash by aborting this thread, so it is closed here.
+            If SplashFrom IsNot Nothing Then SplashFrom.Close()
 
         End Try
     End Sub
