@@ -14,7 +14,7 @@ Imports Xunit
 Public Class BusinessTests
     Implements IDisposable
 
-    Private ReadOnly psLic As String = Application.StartupPath & "\FinIntegrateADUser_Securities.lic"
+    Private Shared ReadOnly psLic As String = Application.StartupPath & "\FinIntegrateADUser_Securities.lic"
     Private ReadOnly psDefault As String = Application.StartupPath & "/FinIntegrateADUserDefault.xml"
     Private ReadOnly psDbFolder As String = Path.Combine(Path.GetTempPath(), "biztests-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly ep As New ErrorProvider
@@ -48,7 +48,7 @@ Public Class BusinessTests
     End Sub
 
 #Region "Helpers"
-    Private Sub WriteLic(ByVal sPassword As String)
+    Friend Shared Sub WriteLic(ByVal sPassword As String)
         Dim ds As New DataSet
         ds.Tables.Add("Company").Columns.Add("CompanyName")
         ds.Tables("Company").Rows.Add("")
@@ -60,7 +60,7 @@ Public Class BusinessTests
     End Sub
 
     ''' <summary>Runs act while answering the next message box with sButton; the answer keeps its text.</summary>
-    Private Shared Function Box(ByVal sButton As String, ByVal act As Action) As MessageBoxAnswer
+    Friend Shared Function Box(ByVal sButton As String, ByVal act As Action) As MessageBoxAnswer
         Dim answer As New MessageBoxAnswer(sButton)
         Using answer
             act()
@@ -69,7 +69,7 @@ Public Class BusinessTests
     End Function
 
     ''' <summary>Runs act and fails, with the box's text, if it showed a message box.</summary>
-    Private Shared Sub Quiet(ByVal act As Action)
+    Friend Shared Sub Quiet(ByVal act As Action)
         Assert.Null(Box("OK", act).Text)
     End Sub
 
@@ -167,7 +167,7 @@ Public Class BusinessTests
         Dim txtKey As New TextBox With {.Text = "KEY-12345"}, txtCode As New TextBox With {.Text = "Ab3dEf9h"}
         Dim answer = Box("OK", Sub() blnOk = cls.gf_Validate(ep, txtKey, txtCode))
         Assert.False(blnOk)
-        Assert.Equal("This reset password series no. is not valid for the reset password code.", answer.Text)
+        Assert.Equal("This password reset key is not valid for the password reset code.", answer.Text)
 
         Quiet(Sub()
                   Assert.True(cls.gf_SaveRecord("admin"))
