@@ -134,7 +134,11 @@ Public Class clsFinintegrateADUserPatch
             inForm.progressFinDeferTax.Increment(5)
             System.Windows.Forms.Application.DoEvents()
 
+            ' Under Mono, a Close before the splash has its window, or a message box shown before
+            ' the splash thread has closed it, leaves the splash open and modal, locking this form.
+            SpinWait.SpinUntil(Function() SplashFrom IsNot Nothing AndAlso SplashFrom.IsHandleCreated, 5000)
             SplashFrom.Close()
+            myThread.Join(5000)
             gclsError.gf_ErrorHandler("PatchSuccess", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
             inForm.progressFinDeferTax.Value = 0
         Catch ex As Exception
