@@ -32,7 +32,7 @@ Module globalModule
 
         Catch Ex As Exception
             ' The caller ends the splash by aborting this thread, so it is closed here.
-            If SplashFrom IsNot Nothing Then SplashFrom.Close()
+            If SplashFrom IsNot Nothing AndAlso Not SplashFrom.IsDisposed Then SplashFrom.Close()
 
         End Try
     End Sub

@@ -3,7 +3,8 @@ Imports FinIntegrateADUserBusiness
 Imports FinIntegrateADUserControl
 Imports Xunit
 
-' The tests share the program folder's files and answer message boxes, so none run side by side.
+' The tests share the program folder's files and answer message boxes, and WinForms drawing under
+' Mono is not safe from two test threads at once, so none run side by side.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

@@ -1,10 +1,6 @@
 Imports System.IO
 Imports Xunit
 
-' WinForms drawing under Mono (libgdiplus, pango) is not safe from two test threads at once: test
-' classes run one after another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class PatchTests
     ' Writes the version file the way clsFinintegrateADUserPatch.UpdateVersion does: one
     ' M_Version row, with its schema.
