@@ -27,11 +27,10 @@ Public Class clsLogin
     ''' </summary>
     Public Function gf_RetrieveRecord(ByVal txtUserId As TextBox, ByVal txtPassword As TextBox) As Boolean
         Try
-            For Each dr As DataRow In gf_ReadXml(gsSecuritiesFile).Tables("User").Rows
-                If clsExtended.IsDBStrNull(dr("UserId")) = txtUserId.Text And clsExtended.IsDBStrNull(dr("Password")) = txtPassword.Text Then
-                    Return True
-                End If
-            Next
+            Dim dr As DataRow = gf_UserRow(gf_ReadXml(gsSecuritiesFile), txtUserId.Text)
+            If dr IsNot Nothing AndAlso clsExtended.IsDBStrNull(dr("Password")) = txtPassword.Text Then
+                Return True
+            End If
             gclsError.gf_ErrorHandler("InvalidLogin", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
             txtPassword.Focus()
             txtPassword.SelectAll()

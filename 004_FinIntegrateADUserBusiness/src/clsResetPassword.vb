@@ -20,13 +20,12 @@ Public Class clsResetPassword
     Public Function gf_SaveRecord(ByVal sUserId As String) As Boolean
         Try
             Dim ds As DataSet = gf_ReadXml(gsSecuritiesFile)
-            For Each dr As DataRow In ds.Tables("User").Rows
-                If clsExtended.IsDBStrNull(dr("UserId")) = sUserId Then
-                    dr("Password") = "admin"
-                    gf_WriteXml(ds, gsSecuritiesFile)
-                    Return True
-                End If
-            Next
+            Dim dr As DataRow = gf_UserRow(ds, sUserId)
+            If dr IsNot Nothing Then
+                dr("Password") = "admin"
+                gf_WriteXml(ds, gsSecuritiesFile)
+                Return True
+            End If
             gclsError.gf_ErrorHandler("UserNotFound", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
         Catch ex As Exception
             gclsError.gf_ErrorHandler(ex, True)

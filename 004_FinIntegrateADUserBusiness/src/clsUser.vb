@@ -20,20 +20,13 @@ Public Class clsUser
         End Try
     End Sub
 
-    Private Function pf_UserRow(ByVal ds As DataSet) As DataRow
-        For Each dr As DataRow In ds.Tables("User").Rows
-            If clsExtended.IsDBStrNull(dr("UserId")) = psUserId Then Return dr
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>
     ''' The old password must be the stored one, the new one not blank and its confirmation equal.
     ''' </summary>
     Public Function gf_Validate(ByVal ep As ErrorProvider, ByVal txtOldPassword As TextBox, ByVal txtPassword As TextBox, ByVal txtRePassword As TextBox) As Boolean
         ep.Clear()
         Try
-            Dim dr As DataRow = pf_UserRow(gf_ReadXml(psFilePath))
+            Dim dr As DataRow = gf_UserRow(gf_ReadXml(psFilePath), psUserId)
             If dr Is Nothing OrElse clsExtended.IsDBStrNull(dr("Password")) <> txtOldPassword.Text Then
                 Return gf_SetError(ep, txtOldPassword, "InvalidOldPassword")
             End If
@@ -53,7 +46,7 @@ Public Class clsUser
     Public Function gf_SaveRecord(ByVal txtPassword As TextBox, ByVal sFilePath As String) As Boolean
         Try
             Dim ds As DataSet = gf_ReadXml(sFilePath)
-            pf_UserRow(ds)("Password") = txtPassword.Text
+            gf_UserRow(ds, psUserId)("Password") = txtPassword.Text
             gf_WriteXml(ds, sFilePath)
             Return True
         Catch ex As Exception

@@ -32,6 +32,16 @@ Module globalModule
     End Sub
 
     ''' <summary>
+    ''' The row of this user id in the User table of the licence file, or Nothing.
+    ''' </summary>
+    Friend Function gf_UserRow(ByVal ds As DataSet, ByVal sUserId As String) As DataRow
+        For Each dr As DataRow In ds.Tables("User").Rows
+            If clsExtended.IsDBStrNull(dr("UserId")) = sUserId Then Return dr
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
     ''' Marks ctl with the message of key on the provider, and returns False for the caller.
     ''' </summary>
     Friend Function gf_SetError(ByVal ep As ErrorProvider, ByVal ctl As Control, ByVal sKey As String) As Boolean
