@@ -120,6 +120,7 @@ Public Class clsFinintegrateADUserPatch
 
             ' On failure the licence file is left untouched, so it still records the old version.
             If Not UpdateApplication(inForm) Then
+                CloseSplash(myThread)
                 gclsError.gf_ErrorHandler("PatchFailed", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
                 inForm.progressFinDeferTax.Value = 0
                 Exit Sub
@@ -127,6 +128,7 @@ Public Class clsFinintegrateADUserPatch
 
             ' Program files are already replaced; a failure here leaves the old version recorded.
             If Not UpdateVersion(inForm) Then
+                CloseSplash(myThread)
                 gclsError.gf_ErrorHandler("PatchFailed", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
                 Exit Sub
             End If
@@ -134,17 +136,21 @@ Public Class clsFinintegrateADUserPatch
             inForm.progressFinDeferTax.Increment(5)
             System.Windows.Forms.Application.DoEvents()
 
-            ' Under Mono, a Close before the splash has its window, or a message box shown before
-            ' the splash thread has closed it, leaves the splash open and modal, locking this form.
-            SpinWait.SpinUntil(Function() SplashFrom IsNot Nothing AndAlso SplashFrom.IsHandleCreated, 5000)
-            SplashFrom.Close()
-            myThread.Join(5000)
+            CloseSplash(myThread)
             gclsError.gf_ErrorHandler("PatchSuccess", MessageBoxButtons.OK, MessageBoxIcon.Information, False)
             inForm.progressFinDeferTax.Value = 0
         Catch ex As Exception
             gclsError.gf_ErrorHandler(ex, True)
         End Try
 
+    End Sub
+
+    ' Under Mono, a Close before the splash has its window, or a message box shown before the
+    ' splash thread has closed it, leaves the splash open and modal, locking the patch form.
+    Private Sub CloseSplash(ByVal myThread As Thread)
+        SpinWait.SpinUntil(Function() SplashFrom IsNot Nothing AndAlso SplashFrom.IsHandleCreated, 5000)
+        SplashFrom.Close()
+        myThread.Join(5000)
     End Sub
 
     Private Function UpdateApplication(ByRef inForm As FinIntegrateADUserPatch) As Boolean
