@@ -30,7 +30,7 @@ Public Class clsMain
             TAB.ImageList = tabImageList
             TAB.TabPages.Add(arrMenu(intLoop))
             TAB.TabPages(TAB.TabPages.Count - 1).ImageIndex = 0
-            TAB.TabPages(TAB.TabCount - 1).ForeColor = System.Drawing.Color.Transparent
+            TAB.TabPages(TAB.TabCount - 1).ForeColor = System.Drawing.Color.White
 
             ' AddNodeSec adds to the last tab page, so it has to run right after TabPages.Add for
             ' that tab.
@@ -173,7 +173,7 @@ Public Class clsMain
                 oPanel.Controls(intLoop).Font = New System.Drawing.Font("Microsoft Sans Serif", 9, System.Drawing.FontStyle.Bold)
             Else
                 oPanel.Controls(intLoop).BackColor = Color.RoyalBlue
-                oPanel.Controls(intLoop).ForeColor = Color.Transparent
+                oPanel.Controls(intLoop).ForeColor = Color.White
                 oPanel.Controls(intLoop).Font = New System.Drawing.Font("Microsoft Sans Serif", 9, System.Drawing.FontStyle.Regular)
             End If
         Next intLoop
