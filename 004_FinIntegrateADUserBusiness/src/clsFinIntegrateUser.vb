@@ -66,7 +66,8 @@ Public Class clsFinIntegrateUser
         Dim sPath As String = "LDAP://" & psServer & "/DC=" & psDomain.Replace(".", ",DC=")
         Using deRoot As New System.DirectoryServices.DirectoryEntry(sPath)
             Using dsSearch As New System.DirectoryServices.DirectorySearcher(deRoot)
-                dsSearch.Filter = "(sAMAccountName=" & sUserLogin & ")"
+                ' The login is data, not filter syntax: its special characters are escaped.
+                dsSearch.Filter = "(sAMAccountName=" & sUserLogin.Replace("\", "\5c").Replace("*", "\2a").Replace("(", "\28").Replace(")", "\29").Replace(ChrW(0), "\00") & ")"
                 Return dsSearch.FindOne() IsNot Nothing
             End Using
         End Using
