@@ -69,8 +69,6 @@ Public Class S_ActiveDirectory
             Application.DoEvents()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             Application.DoEvents()
-            ' Under Mono, aborting the thread before the splash has its window breaks the X11 state.
-            Threading.SpinWait.SpinUntil(Function() SplashFrom IsNot Nothing AndAlso SplashFrom.IsHandleCreated, 5000)
             blnValidate = .gf_Validate(mdiForm.ErrorProvider, txtIP1, txtIP2, txtIP3, txtIP4, txtDomainName)
 
             If blnValidate Then
@@ -80,17 +78,17 @@ Public Class S_ActiveDirectory
                 ' cursor and stops the indicator.
                 If blnBlank Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.[Default]
-                    logicalthread.Abort()
+                    gf_EndProcessBar(logicalthread)
                     Application.DoEvents()
                     Me.Close()
                 Else
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.[Default]
-                    logicalthread.Abort()
+                    gf_EndProcessBar(logicalthread)
                     Application.DoEvents()
                 End If
             Else
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.[Default]
-                logicalthread.Abort()
+                gf_EndProcessBar(logicalthread)
                 Application.DoEvents()
             End If
         End With

@@ -26,14 +26,23 @@ Module globalModule
             SplashFrom = New Animated()
             SplashFrom.Parent = Nothing
             ' Run blocks until the splash closes, so BringToFront runs only afterwards. A modal
-            ' splash would leave the caller's window disabled once this thread is aborted.
+            ' splash would leave the caller's window disabled.
             Application.Run(SplashFrom)
             SplashFrom.BringToFront()
 
         Catch Ex As Exception
-            ' The caller ends the splash by aborting this thread, so it is closed here.
-            If SplashFrom IsNot Nothing AndAlso Not SplashFrom.IsDisposed Then SplashFrom.Close()
 
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends the splash of BackgroundProcessBar: once it has its window, it is closed on its own
+    ''' thread, and that thread is waited for. Under Mono, aborting the thread breaks the X11 state
+    ''' when the abort lands in the splash's window creation or drawing.
+    ''' </summary>
+    Public Sub gf_EndProcessBar(ByVal logicalthread As Threading.Thread)
+        Threading.SpinWait.SpinUntil(Function() SplashFrom IsNot Nothing AndAlso SplashFrom.IsHandleCreated, 5000)
+        SplashFrom.BeginInvoke(New MethodInvoker(AddressOf SplashFrom.Close))
+        logicalthread.Join(5000)
     End Sub
 End Module
