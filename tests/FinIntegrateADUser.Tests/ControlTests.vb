@@ -63,7 +63,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>Calls a control's protected On... method, as the control's own input would.</summary>
-    Private Shared Sub Invoke(ByVal ctl As Control, ByVal sMethod As String, ByVal e As EventArgs)
+    Friend Shared Sub Invoke(ByVal ctl As Control, ByVal sMethod As String, ByVal e As EventArgs)
         ctl.GetType().GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(ctl, New Object() {e})
     End Sub
 End Class

@@ -4,12 +4,14 @@ Imports Xunit
 
 ''' <summary>
 ''' The program as it joins itself: its main window shows the login on load, the login opens the
-''' menu, the menu's buttons list the screens, and a click on a screen opens it through ShowForm.
+''' menu, the menu's buttons list the screens, and a click on a screen opens it through ShowForm;
+''' each screen's job is then done on its own controls and ToolStrip buttons.
 ''' </summary>
 Public Class ProgramTests
     Implements IDisposable
 
     Private ReadOnly psDefault As String = Application.StartupPath & "/FinIntegrateADUserDefault.xml"
+    Private ReadOnly psDbFolder As String = Path.Combine(Path.GetTempPath(), "dbtests-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly mdi As Form
     Private ReadOnly frmLogin As Form
 
@@ -17,8 +19,10 @@ Public Class ProgramTests
     ''' Shows the program's own main window (its default instance, as My.Application does).
     ''' </summary>
     Public Sub New()
-        BusinessTests.WriteLic("admin")
+        BusinessTests.ShippedLic()
         File.Delete(psDefault)
+        Directory.CreateDirectory(psDbFolder)
+        File.Copy(BusinessTests.Repo("stubs", "FinIntegrate", "FinIntegrate.xml"), Path.Combine(psDbFolder, "FinIntegrate.xml"))
         Dim tMyProject As Type = GetType(FinIntegrateADUser.clsMain).Assembly.GetType("FinIntegrateADUser.My.MyProject")
         Dim oForms As Object = tMyProject.GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         mdi = DirectCast(oForms.GetType().GetProperty("mdiForm").GetValue(oForms), Form)
@@ -28,8 +32,12 @@ Public Class ProgramTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not mdi.IsDisposed Then mdi.Close()
+        ' A screen left with unsaved changes may ask on the way out; No leaves them.
+        If Not mdi.IsDisposed Then BusinessTests.Box("No", Sub() mdi.Close())
+        ' The login box outlives the window it was hidden in; the next test's window needs a new one.
+        frmLogin.Dispose()
         Application.DoEvents()
+        Directory.Delete(psDbFolder, True)
     End Sub
 
     Private Shared Function Ctl(ByVal parent As Control, ByVal sName As String) As Control
@@ -54,17 +62,40 @@ Public Class ProgramTests
         Return lv
     End Function
 
+    ''' <summary>Opens the screen through the menu and returns it.</summary>
+    Private Function Screen(ByVal iTab As Integer, ByVal sButton As String, ByVal sName As String) As Form
+        OpenScreen(iTab, sButton)
+        Return mdi.MdiChildren.Single(Function(f) f.Name = sName And Not f.IsDisposed)
+    End Function
+
+    ''' <summary>Clicks a button ("Save", "Delete", "Close") of the screen's ToolStrip.</summary>
+    Private Shared Sub Press(ByVal frm As Form, ByVal sButton As String)
+        DirectCast(Ctl(frm, "ToolStrip"), FinIntegrateADUserControl.ToolStrip).tsForm.Items(sButton & "ToolStripButton").PerformClick()
+    End Sub
+
+    ''' <summary>The error mark that the main window's ErrorProvider shows on the control.</summary>
+    Private Function ErrorOn(ByVal ctl As Control) As String
+        Return DirectCast(mdi.GetType().GetProperty("ErrorProvider", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(mdi), ErrorProvider).GetError(ctl)
+    End Function
+
+    ''' <summary>The ADUser rows of the database on disk, "login|name|group|code", ";" between rows.</summary>
+    Private Function Users() As String
+        Dim ds As New DataSet
+        ds.ReadXml(Path.Combine(psDbFolder, "FinIntegrate.xml"))
+        Return String.Join(";", ds.Tables("ADUser").Rows.Cast(Of DataRow).Select(Function(dr) String.Join("|", dr.ItemArray)))
+    End Function
+
     Private Function ChildNames() As String()
         Return mdi.MdiChildren.Where(Function(f) Not f.IsDisposed And f.Visible).Select(Function(f) f.Name).ToArray()
     End Function
 
-    Private Sub WriteDefault(ByVal sLocation As String)
+    Private Sub WriteDefault(ByVal sLocation As String, Optional ByVal sServer As String = "", Optional ByVal sDomain As String = "")
         Dim ds As New DataSet
         ds.Tables.Add("FinIntegrate").Columns.Add("FinIntegrateLocation")
         ds.Tables("FinIntegrate").Rows.Add(sLocation)
         ds.Tables.Add("ActiveDirectory").Columns.Add("ActiveDirectoryServer")
         ds.Tables("ActiveDirectory").Columns.Add("ActiveDirectoryDomain")
-        ds.Tables("ActiveDirectory").Rows.Add("", "")
+        ds.Tables("ActiveDirectory").Rows.Add(sServer, sDomain)
         ds.WriteXml(psDefault, XmlWriteMode.WriteSchema)
     End Sub
 
@@ -124,5 +155,144 @@ Public Class ProgramTests
 
         DirectCast(Ctl(frmLogin, "btnCancel"), Button).PerformClick()
         Assert.True(mdi.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyProfileIsSavedAndShownAgain()
+        LogIn("admin")
+        Dim frm As Form = Screen(0, "btnCompany", "S_Company")
+        Ctl(frm, "txtCompanyName").Text = "Acme Trading"
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.True(frm.IsDisposed)
+        Assert.Equal("Acme Trading", Ctl(Screen(0, "btnCompany", "S_Company"), "txtCompanyName").Text)
+    End Sub
+
+    <Fact>
+    Public Sub AdminPasswordIsChangedOnItsScreen()
+        LogIn("admin")
+        Dim frm As Form = Screen(0, "btnUser", "S_User")
+        Assert.Equal("admin", Ctl(frm, "txtUserID").Text)
+        Ctl(frm, "txtOldPassword").Text = "wrong"
+        Ctl(frm, "txtPassword").Text = "s3cret"
+        Ctl(frm, "txtRePassword").Text = "s3cret"
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.NotEmpty(ErrorOn(Ctl(frm, "txtOldPassword")))
+        Ctl(frm, "txtOldPassword").Text = "admin"
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.True(frm.IsDisposed)
+        Dim ds As New DataSet
+        ds.ReadXml(BusinessTests.psLic)
+        Assert.Equal("s3cret", ds.Tables("User").Rows(0)("Password"))
+    End Sub
+
+    <Fact>
+    Public Sub FinIntegrateLocationIsValidatedSavedOnCloseAndShownAgain()
+        LogIn("admin")
+        Dim frm As Form = Screen(1, "btnFinIntegrate", "S_FinIntegrate")
+        Dim txtLocation As Control = Ctl(frm, "txtLocation")
+        txtLocation.Text = Directory.CreateDirectory(Path.Combine(psDbFolder, "empty")).FullName
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.NotEmpty(ErrorOn(txtLocation))
+        Assert.False(frm.IsDisposed)
+
+        ' Close with the change unsaved asks, and Yes saves it.
+        txtLocation.Text = psDbFolder
+        Assert.Equal("Do you want to save the changes?", BusinessTests.Box("Yes", Sub() Press(frm, "Close")).Text)
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(psDbFolder, Ctl(Screen(1, "btnFinIntegrate", "S_FinIntegrate"), "txtLocation").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ActiveDirectoryServerIsSavedAndShownAgain()
+        WriteDefault(psDbFolder)
+        LogIn("admin")
+        Dim frm As Form = Screen(1, "btnActiveDirectory", "S_ActiveDirectory")
+        Dim sBoxes = {"txtIP1", "txtIP2", "txtIP3", "txtIP4", "txtDomainName"}, sValues = {"127", "0", "0", "1", "example.local"}
+        For i As Integer = 0 To 4
+            Ctl(frm, sBoxes(i)).Text = If(i = 1, "300", sValues(i))
+        Next
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.NotEmpty(ErrorOn(Ctl(frm, "txtIP2")))
+        Assert.False(frm.IsDisposed)
+        Ctl(frm, "txtIP2").Text = "0"
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.True(frm.IsDisposed)
+        frm = Screen(1, "btnActiveDirectory", "S_ActiveDirectory")
+        Assert.Equal(sValues, sBoxes.Select(Function(sBox) Ctl(frm, sBox).Text))
+    End Sub
+
+    ''' <summary>The user screen, opened with the sample database and the directory stand-in set up.</summary>
+    Private Function UserScreen() As Form
+        WriteDefault(psDbFolder, "127.0.0.1", "example.local")
+        LogIn("admin")
+        Dim frm As Form = Screen(2, "btnFinIntegrateUser", "S_FinIntegrateUser")
+        ControlTests.Invoke(Ctl(frm, "lblAdd"), "OnClick", EventArgs.Empty)
+        Return frm
+    End Function
+
+    Private Shared Sub FillUser(ByVal frm As Form, ByVal sLogin As String, ByVal sName As String, ByVal sGroup As String, ByVal sGroupFile As String)
+        Ctl(frm, "txtUserId").Text = sLogin
+        Ctl(frm, "txtUserName").Text = sName
+        DirectCast(Ctl(frm, "CmbUserGroup"), ComboBox).SelectedValue = sGroup
+        Ctl(frm, "cboFinIntegrateGroupFile").Text = sGroupFile
+    End Sub
+
+    ''' <summary>Back to the summary, as a user clicks its tab, and a double-click on the first row.</summary>
+    Private Shared Sub OpenFirstUser(ByVal frm As Form)
+        DirectCast(Ctl(frm, "tabInfomation"), TabControl).SelectedIndex = 0
+        Dim dgv As DataGridView = DirectCast(Ctl(frm, "dgvData"), DataGridView)
+        dgv.CurrentCell = dgv.Rows(0).Cells(0)
+        ControlTests.Invoke(dgv, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+    End Sub
+
+    <Fact>
+    Public Sub DirectoryUserIsAddedEditedAndDeleted()
+        Dim frm As Form = UserScreen()
+        FillUser(frm, "jsmith", "John Smith", "1", "North Branch")
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.Equal("jsmith|John Smith|1|GF002", Users())
+
+        OpenFirstUser(frm)
+        Assert.False(Ctl(frm, "txtUserId").Enabled)
+        Assert.Equal({"jsmith", "John Smith", "1", "North Branch"}, {Ctl(frm, "txtUserId").Text, Ctl(frm, "txtUserName").Text, DirectCast(Ctl(frm, "CmbUserGroup"), ComboBox).SelectedValue, Ctl(frm, "cboFinIntegrateGroupFile").Text})
+        Ctl(frm, "txtUserName").Text = "John A. Smith"
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.Equal("jsmith|John A. Smith|1|GF002", Users())
+
+        OpenFirstUser(frm)
+        Assert.Equal("Do you want to delete this user?", BusinessTests.Box("Yes", Sub() Press(frm, "Delete")).Text)
+        Assert.Equal("", Users())
+    End Sub
+
+    <Fact>
+    Public Sub UserScreenRefusesBlankFieldsAndLoginsThatAreUnknownWildOrTaken()
+        ' akumar is in the directory, so only the database can refuse it.
+        Dim ds As New DataSet, sDb = Path.Combine(psDbFolder, "FinIntegrate.xml")
+        ds.ReadXml(sDb)
+        ds.Tables("ADUser").Rows.Add("akumar", "Anil Kumar", "2", "")
+        ds.WriteXml(sDb, XmlWriteMode.WriteSchema)
+        Dim frm As Form = UserScreen()
+        For Each c In {("", "", "", "txtUserId"), ("mlee", "", "", "txtUserName"), ("mlee", "Mary Lee", "", "CmbUserGroup"),
+                       ("nobody", "No Body", "2", "txtUserId"), ("jsm*", "John Smith", "2", "txtUserId"), ("*", "Any", "2", "txtUserId"),
+                       ("akumar", "Anil Kumar", "2", "txtUserId")}
+            FillUser(frm, c.Item1, c.Item2, c.Item3, "")
+            BusinessTests.Quiet(Sub() Press(frm, "Save"))
+            Assert.NotEmpty(ErrorOn(Ctl(frm, c.Item4)))
+        Next
+        ' A delete needs a loaded user.
+        BusinessTests.Quiet(Sub() Press(frm, "Delete"))
+        Assert.NotEmpty(ErrorOn(Ctl(frm, "txtUserId")))
+        Assert.Equal("akumar|Anil Kumar|2|", Users())
+    End Sub
+
+    <Fact>
+    Public Sub UserGroup2NeedsNoGroupFile()
+        Dim frm As Form = UserScreen()
+        FillUser(frm, "mlee", "Mary Lee", "1", "")
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.NotEmpty(ErrorOn(Ctl(frm, "cboFinIntegrateGroupFile")))
+        FillUser(frm, "mlee", "Mary Lee", "2", "")
+        BusinessTests.Quiet(Sub() Press(frm, "Save"))
+        Assert.Equal("mlee|Mary Lee|2|", Users())
     End Sub
 End Class
