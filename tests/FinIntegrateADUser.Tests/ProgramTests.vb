@@ -58,7 +58,7 @@ Public Class ProgramTests
         DirectCast(Ctl(tab.TabPages(iTab), sButton), Button).PerformClick()
         Dim lv As ListView = tab.TabPages(iTab).Controls.Find("Secpanel", False)(0).Controls.OfType(Of ListView).Single()
         lv.FocusedItem = lv.Items(0)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lv, New Object() {EventArgs.Empty})
+        ControlTests.Invoke(lv, "OnClick", EventArgs.Empty)
         Return lv
     End Function
 
@@ -89,13 +89,12 @@ Public Class ProgramTests
         Return mdi.MdiChildren.Where(Function(f) Not f.IsDisposed And f.Visible).Select(Function(f) f.Name).ToArray()
     End Function
 
+    ''' <summary>Sets the values in the settings file that the login box wrote on load.</summary>
     Private Sub WriteDefault(ByVal sLocation As String, Optional ByVal sServer As String = "", Optional ByVal sDomain As String = "")
         Dim ds As New DataSet
-        ds.Tables.Add("FinIntegrate").Columns.Add("FinIntegrateLocation")
-        ds.Tables("FinIntegrate").Rows.Add(sLocation)
-        ds.Tables.Add("ActiveDirectory").Columns.Add("ActiveDirectoryServer")
-        ds.Tables("ActiveDirectory").Columns.Add("ActiveDirectoryDomain")
-        ds.Tables("ActiveDirectory").Rows.Add(sServer, sDomain)
+        ds.ReadXml(psDefault)
+        ds.Tables("FinIntegrate").Rows(0)("FinIntegrateLocation") = sLocation
+        ds.Tables("ActiveDirectory").Rows(0).ItemArray = {sServer, sDomain}
         ds.WriteXml(psDefault, XmlWriteMode.WriteSchema)
     End Sub
 
