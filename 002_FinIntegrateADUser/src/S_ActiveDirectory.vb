@@ -37,11 +37,14 @@ Public Class S_ActiveDirectory
 #Region "ToolStrip"
     Private Sub ToolStrip_ToolBarbtnClose_Click() Handles ToolStrip.ToolBarbtnClose_Click
         ' Asking user for saving when data is modified 
-        If clsData.gf_CloseForm(Me, mModified) = Windows.Forms.DialogResult.Yes Then
+        Dim dlgResult As Windows.Forms.DialogResult = clsData.gf_CloseForm(Me, mModified)
+        If dlgResult = Windows.Forms.DialogResult.Yes Then
             ToolStrip_ToolBarbtnSave_Click()
+        ElseIf dlgResult = Windows.Forms.DialogResult.No Then
+            ' The form has closed unsaved. After Cancel, or a save that failed, the edits are
+            ' still pending and the next close asks again.
+            mModified = clsData.Modified.None
         End If
-        ' This is reset whatever the answer, so the form no longer reports pending changes.
-        mModified = clsData.Modified.None
     End Sub
 
     Private Sub txtbox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIP2.TextChanged, txtIP1.TextChanged, txtIP3.TextChanged, txtIP4.TextChanged, txtDomainName.TextChanged

@@ -25,13 +25,14 @@ Public Class S_FinIntegrate
 #Region "Tool Strip"
 
     Private Sub ToolStrip_ToolBarbtnClose_Click() Handles ToolStrip.ToolBarbtnClose_Click
-        If clsData.gf_CloseForm(Me, mModified) = Windows.Forms.DialogResult.Yes Then
+        Dim dlgResult As Windows.Forms.DialogResult = clsData.gf_CloseForm(Me, mModified)
+        If dlgResult = Windows.Forms.DialogResult.Yes Then
             Call ToolStrip_ToolBarbtnSave_Click()
+        ElseIf dlgResult = Windows.Forms.DialogResult.No Then
+            ' Cleared only when the form has closed unsaved; after Cancel, or a save that failed,
+            ' the next close asks again.
+            mModified = clsData.Modified.No
         End If
-
-        ' Cleared whatever the answer, so no further prompt appears unless the location is edited
-        ' again.
-        mModified = clsData.Modified.No
     End Sub
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click

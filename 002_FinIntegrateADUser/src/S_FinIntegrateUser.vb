@@ -92,12 +92,14 @@ Public Class S_FinIntegrateUser
     ''' </summary>
     Private Sub ToolStrip_ToolBarbtnClose_Click() Handles ToolStrip.ToolBarbtnClose_Click
         iClickTime = 1
-        If clsData.gf_CloseForm(Me, mModified) = Windows.Forms.DialogResult.Yes Then
+        Dim dlgResult As Windows.Forms.DialogResult = clsData.gf_CloseForm(Me, mModified)
+        If dlgResult = Windows.Forms.DialogResult.Yes Then
             Call pf_FormSaveNClose()
+        ElseIf dlgResult = Windows.Forms.DialogResult.No Then
+            ' The form has closed unsaved. After Cancel, or a save that failed, the edits are still
+            ' pending and the next close or leave asks again.
+            mModified = clsData.Modified.NoChange
         End If
-
-        ' The flag is cleared whatever the answer was, so later leave events do not prompt again.
-        mModified = clsData.Modified.NoChange
         iClickTime = 0
     End Sub
 
@@ -240,9 +242,11 @@ Public Class S_FinIntegrateUser
             Exit Sub
         ElseIf Me.tabInfomation.Focused Then
             If clsData.gf_CloseForm(mModified) = Windows.Forms.DialogResult.Yes Then
+                ' A save that fails keeps the edits pending.
                 Call Me.ToolStrip_ToolBarbtnSave_Click()
+            Else
+                mModified = clsData.Modified.NoChange
             End If
-            mModified = clsData.Modified.NoChange
         End If
 
     End Sub

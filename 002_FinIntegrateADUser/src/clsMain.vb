@@ -321,8 +321,11 @@ Public Class clsMain
             Dim dtblActiveDirectory As New DataTable
             Dim objSetupXML As System.IO.FileStream
             objSetupXML = New System.IO.FileStream(Application.StartupPath & "/FinIntegrateADUserDefault.xml", System.IO.FileMode.Open)
-            ds.ReadXml(objSetupXML)
-            objSetupXML.Close()
+            Try
+                ds.ReadXml(objSetupXML)
+            Finally
+                objSetupXML.Close()
+            End Try
             With ds
                 dtblFinIntegrate = .Tables(.Tables.IndexOf("FinIntegrate"))
                 dtblActiveDirectory = .Tables(.Tables.IndexOf("ActiveDirectory"))
@@ -454,6 +457,7 @@ Public Class clsMain
             End If
         Catch ex As Exception
             mdiForm.Cursor = Cursors.Default
+            gclsError.gf_ErrorHandler(ex, False)
         Finally
             Try
                 mdiForm.Cursor = Cursors.Default

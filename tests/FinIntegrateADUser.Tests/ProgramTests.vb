@@ -212,12 +212,23 @@ Public Class ProgramTests
         Next
         BusinessTests.Quiet(Sub() Press(frm, "Save"))
         Assert.NotEmpty(ErrorOn(Ctl(frm, "txtIP2")))
-        Assert.False(frm.IsDisposed)
+        AsksOnEachCloseUntilSaved(frm)
         Ctl(frm, "txtIP2").Text = "0"
         BusinessTests.Quiet(Sub() Press(frm, "Save"))
         Assert.True(frm.IsDisposed)
         frm = Screen(1, "btnActiveDirectory", "S_ActiveDirectory")
         Assert.Equal(sValues, sBoxes.Select(Function(sBox) Ctl(frm, sBox).Text))
+    End Sub
+
+    ''' <summary>
+    ''' With a refused edit pending, Close asks each time: after Cancel, and after Yes whose save is
+    ''' refused, the screen stays open with the edit still unsaved.
+    ''' </summary>
+    Private Shared Sub AsksOnEachCloseUntilSaved(ByVal frm As Form)
+        For Each sAnswer As String In {"Cancel", "Yes", "Cancel"}
+            Assert.Equal("Do you want to save the changes?", BusinessTests.Box(sAnswer, Sub() Press(frm, "Close")).Text)
+        Next
+        Assert.False(frm.IsDisposed)
     End Sub
 
     ''' <summary>The user screen, opened with the sample database and the directory stand-in set up.</summary>
@@ -281,6 +292,7 @@ Public Class ProgramTests
         ' A delete needs a loaded user.
         BusinessTests.Quiet(Sub() Press(frm, "Delete"))
         Assert.NotEmpty(ErrorOn(Ctl(frm, "txtUserId")))
+        AsksOnEachCloseUntilSaved(frm)
         Assert.Equal("akumar|Anil Kumar|2|", Users())
     End Sub
 
