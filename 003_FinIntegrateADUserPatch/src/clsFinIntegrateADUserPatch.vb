@@ -58,8 +58,11 @@ Public Class clsFinintegrateADUserPatch
 
             ' FileMode.Open throws when the licence file is missing.
             oFs = New FileStream(strFilename, FileMode.Open)
-            oDs.ReadXml(oFs)
-            oFs.Close()
+            Try
+                oDs.ReadXml(oFs)
+            Finally
+                oFs.Close()
+            End Try
 
             ' A licence file without an M_Version table cannot be patched.
             If oDs.Tables.IndexOf("M_Version") = -1 Then
@@ -72,17 +75,17 @@ Public Class clsFinintegrateADUserPatch
             If dtPrevData.rows.count > 0 Then
                 ' Every row overwrites the result, so the last row decides it.
                 For iCount As Integer = 0 To dtPrevData.Rows.Count - 1
-                    dtDataRow = dtPrevData.DataSet.Tables(0).Rows(iCount)
+                    dtDataRow = dtPrevData.Rows(iCount)
                     With dtDataRow
                         myLicenseStructure.Version = .Item("Version")
                         myLicenseStructure.PatchVersion = .Item("PatchVersion")
-                        ' Versions are compared as text, character by character, not as numbers.
-                        If myLicenseStructure.Version <= PreviousADUserVer And myLicenseStructure.PatchVersion <= PreviouspatchVer Then
+                        ' Versions are compared part by part as numbers, so 1.10.0 is above 1.3.0.
+                        If New Version(myLicenseStructure.Version) <= New Version(PreviousADUserVer) And New Version(myLicenseStructure.PatchVersion) <= New Version(PreviouspatchVer) Then
                             CheckPrevousVersion = True
                         Else
-                            If myLicenseStructure.Version <= FinIntegrateADUserVer And myLicenseStructure.PatchVersion <= patchVer Then
+                            If New Version(myLicenseStructure.Version) <= New Version(FinIntegrateADUserVer) And New Version(myLicenseStructure.PatchVersion) <= New Version(patchVer) Then
                                 CheckPrevousVersion = True
-                            ElseIf myLicenseStructure.Version > FinIntegrateADUserVer And myLicenseStructure.PatchVersion > patchVer Then
+                            ElseIf New Version(myLicenseStructure.Version) > New Version(FinIntegrateADUserVer) And New Version(myLicenseStructure.PatchVersion) > New Version(patchVer) Then
                                 CheckPrevousVersion = False
                                 blnMoreLatestVersion = True
                             Else
@@ -96,6 +99,8 @@ Public Class clsFinintegrateADUserPatch
             End If
 
         Catch ex As Exception
+            ' A version file that cannot be read gives no version to patch from.
+            CheckPrevousVersion = False
             gclsError.gf_ErrorHandler(ex, True)
         End Try
 

@@ -72,9 +72,11 @@ Public Class PatchTests
     End Sub
 
     <Fact>
-    Public Sub PatchRefusesAFolderWithoutTheProgramANewerVersionAndAMixedOne()
+    Public Sub PatchRefusesAFolderWithoutTheProgramOrItsVersionFileANewerVersionAndAMixedOne()
         Assert.Equal("FinIntegrate AD User is not installed in this folder.", Patch().Text)
         Install()
+        File.Delete(Path.Combine(psFolder, "FinIntegrateADUser_Infor.lic"))
+        Assert.Equal("The installed version cannot be patched by this patch. Please install the previous version first.", Patch().Text)
         WriteVersion("1.4.0", "1.4.0")
         Assert.Equal("A newer version is already installed.", Patch().Text)
         ' After a newer version, the same form must not still take a mixed one for newer.
