@@ -80,12 +80,13 @@ Public Class clsFinintegrateADUserPatch
                         myLicenseStructure.Version = .Item("Version")
                         myLicenseStructure.PatchVersion = .Item("PatchVersion")
                         ' Versions are compared part by part as numbers, so 1.10.0 is above 1.3.0.
-                        If New Version(myLicenseStructure.Version) <= New Version(PreviousADUserVer) And New Version(myLicenseStructure.PatchVersion) <= New Version(PreviouspatchVer) Then
+                        Dim verVersion As New Version(myLicenseStructure.Version), verPatchVersion As New Version(myLicenseStructure.PatchVersion)
+                        If verVersion <= New Version(PreviousADUserVer) And verPatchVersion <= New Version(PreviouspatchVer) Then
                             CheckPrevousVersion = True
                         Else
-                            If New Version(myLicenseStructure.Version) <= New Version(FinIntegrateADUserVer) And New Version(myLicenseStructure.PatchVersion) <= New Version(patchVer) Then
+                            If verVersion <= New Version(FinIntegrateADUserVer) And verPatchVersion <= New Version(patchVer) Then
                                 CheckPrevousVersion = True
-                            ElseIf New Version(myLicenseStructure.Version) > New Version(FinIntegrateADUserVer) And New Version(myLicenseStructure.PatchVersion) > New Version(patchVer) Then
+                            ElseIf verVersion > New Version(FinIntegrateADUserVer) And verPatchVersion > New Version(patchVer) Then
                                 CheckPrevousVersion = False
                                 blnMoreLatestVersion = True
                             Else
