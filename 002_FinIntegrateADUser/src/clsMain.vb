@@ -238,14 +238,9 @@ Public Class clsMain
 
         For intLoop As Integer = 0 To objDatatable.Rows.Count - 1
             Dim lvi As ListViewItem
-            Dim iconImageList As New ImageList()
             Dim intIcon As Integer = selectIcon(objDatatable.Rows(intLoop)("code"))
-            With iconImageList
-                .ImageSize = New Size(48, 48)
-            End With
 
             lv.SmallImageList = imglistIcon
-            iconImageList.ColorDepth = ColorDepth.Depth32Bit
             ' SubItems(0) is this name and SubItems(1) is the code added below. Lv_Click reads the
             ' code from index 1.
             lvi = New ListViewItem(CStr(objDatatable.Rows(intLoop)("name")), intIcon)
@@ -263,7 +258,7 @@ Public Class clsMain
         panelSec.BringToFront()
     End Sub
 
-    Private Function addIcon(ByVal imglistIcon As ImageList)
+    Private Function addIcon(ByVal imglistIcon As ImageList) As ImageList
         With imglistIcon.Images
             .Add(My.Resources.Company_Profile)
             .Add(My.Resources.User)
@@ -299,15 +294,14 @@ Public Class clsMain
     ''' </summary>
     Public Sub Lv_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim lvi As ListViewItem = DirectCast(sender, ListView).FocusedItem
-        Dim strName As String = lvi.SubItems(0).Text
         Dim strSystem As String = lvi.SubItems(1).Text
         If strSystem = "S_ActiveDirectory" Or strSystem = "S_FinIntegrateUser" Then
-            If gf_Validate(lvi.SubItems(1).Text) = False Then
+            If gf_Validate(strSystem) = False Then
                 Exit Sub
             End If
         End If
 
-        ShowForm(lvi.SubItems(1).Text)
+        ShowForm(strSystem)
     End Sub
     ''' <summary>
     ''' Settings come from FinIntegrateADUserDefault.xml in the startup folder. A missing file, or a
@@ -317,8 +311,8 @@ Public Class clsMain
     Private Function gf_Validate(ByRef sFormName As String) As Boolean
         Try
             Dim ds As New DataSet
-            Dim dtblFinIntegrate As New DataTable
-            Dim dtblActiveDirectory As New DataTable
+            Dim dtblFinIntegrate As DataTable
+            Dim dtblActiveDirectory As DataTable
             Dim objSetupXML As System.IO.FileStream
             objSetupXML = New System.IO.FileStream(Application.StartupPath & "/FinIntegrateADUserDefault.xml", System.IO.FileMode.Open)
             Try
