@@ -61,7 +61,6 @@ Public Class S_ActiveDirectory
 
         With pclsActiveDirectory
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-            logicalthread = Nothing
             logicalthread = New Threading.Thread(AddressOf BackgroundProcessBar)
             logicalthread.Priority = System.Threading.ThreadPriority.Highest
             ' As a background thread, the busy indicator cannot keep the process alive.
@@ -75,11 +74,11 @@ Public Class S_ActiveDirectory
             blnValidate = .gf_Validate(mdiForm.ErrorProvider, txtIP1, txtIP2, txtIP3, txtIP4, txtDomainName)
 
             If blnValidate Then
-                Dim blnBlank As Boolean = .gf_SaveRecord(txtIP1, txtIP2, txtIP3, txtIP4, txtDomainName)
+                Dim blnSaved As Boolean = .gf_SaveRecord(txtIP1, txtIP2, txtIP3, txtIP4, txtDomainName)
 
                 ' The form closes only when gf_SaveRecord returns True. Every branch restores the
                 ' cursor and stops the indicator.
-                If blnBlank Then
+                If blnSaved Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.[Default]
                     gf_EndProcessBar(logicalthread)
                     Application.DoEvents()
