@@ -26,8 +26,6 @@ Public Class S_FinIntegrateUser
         ' Initialization can set blnCloseForm, and the form is closed here once it is shown.
         If Me.blnCloseForm = True Then
             Me.Close()
-        Else
-
         End If
     End Sub
 
@@ -223,9 +221,8 @@ Public Class S_FinIntegrateUser
         End Try
     End Sub
 
-    Private Sub tabInfomation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabInfomation.SelectedIndexChanged
-        ' The handler runs on SelectedIndexChanged. Returning to Summary drops any unsaved entry
-        ' and reloads the grid.
+    Private Sub tabInfomation_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabInfomation.SelectedIndexChanged
+        ' Returning to Summary drops any unsaved entry and reloads the grid.
         If Me.tabInfomation.SelectedIndex = 0 Then 'Select tab Summary
             sUserId = ""
             Call ClearForm()
