@@ -61,8 +61,8 @@ Public Class clsError
     ''' With the default True, errorKey is shown as literal text; pass False to look it up as a
     ''' resource key.
     ''' </summary>
-    Public Function gf_ErrorHandler(ByVal errorKey As String, ByVal msgboxButton As System.Windows.Forms.MessageBoxButtons, ByVal msgBoxIncon As MessageBoxIcon, Optional ByVal strErrorMsg As Boolean = True) As System.Windows.Forms.DialogResult
-        If strErrorMsg Then
+    Public Function gf_ErrorHandler(ByVal errorKey As String, ByVal msgboxButton As System.Windows.Forms.MessageBoxButtons, ByVal msgBoxIncon As MessageBoxIcon, Optional ByVal blnLiteralText As Boolean = True) As System.Windows.Forms.DialogResult
+        If blnLiteralText Then
             Return Forms.MessageBox.Show(errorKey, Forms.Application.ProductName & " " & Forms.Application.ProductVersion, msgboxButton, msgBoxIncon)
         Else
             Return Forms.MessageBox.Show(resourcesError.GetString(errorKey), Forms.Application.ProductName & " " & Forms.Application.ProductVersion, msgboxButton, msgBoxIncon)
