@@ -1,6 +1,6 @@
 Module globalModule
 
-    '(1)Object for Animation of Splash Screen form
+    'Object for Animation of Splash Screen form
     Public SplashFrom As Animated
 
     ''' <summary>
@@ -18,8 +18,6 @@ Module globalModule
         Catch ex As Exception
         End Try
     End Sub
-
-    Public sSQLIntanceName As String
 
     ' displays the splash screen
     Public Sub BackgroundProcessBar()
